@@ -19,6 +19,7 @@ Public Class Estimator
     Public mySettings As New Settings
 
     Public Sub New()
+        mySettings.load()
         With mySettings
             exercisePeriods = .exercisePeriods
             numExercisePeriods = .numExercisePeriods

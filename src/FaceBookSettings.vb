@@ -21,7 +21,7 @@ Public Class FaceBookSettings
   End Sub
 
   Public Sub persist()
-    SaveSetting("BRALALIX", "FBSettings", "updateAfterDrinK", Me.updateAfterDrink)
+    SaveSetting("BRALALIX", "FBSettings", "updateAfterDrink", Me.updateAfterDrink)
     SaveSetting("BRALALIX", "FBSettings", "updateAfterTargetMet", Me.updateAfterTargetMet)
     SaveSetting("BRALALIX", "FBSettings", "updateWeekly", Me.updateWeekly)
     SaveSetting("BRALALIX", "FBSettings", "updateMonthly", Me.updateMonthly)

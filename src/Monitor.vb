@@ -24,8 +24,8 @@ Public Class Monitor
         drinksTaken.Add(t)
         Dim today As String = Format(Now, "yyyy-MM-dd")
         Dim td As String
-        ' "hh" is the 12-hour hour, so the time carries no AM/PM.
-        td = today & "|" & Format(Now, "hh:mm:ss") & "|" & volumeOfDrinksTaken() & "|" & targetVolume
+        ' "HH" is the 24-hour hour, as Graph reads it back.
+        td = today & "|" & Format(Now, "HH:mm:ss") & "|" & volumeOfDrinksTaken() & "|" & targetVolume
         Dim dts As String = GetSetting("BRALALIX", "Monitor", "history", "")
 
         If Not dts = "" Then
@@ -166,7 +166,7 @@ Public Class Monitor
         If hours = 0 Then hours = 8
         ths = targetVolume * 1000
         voi = volumeOfDrinksTaken()
-        co = hours * 3600 + DateDiff(DateInterval.Second, startTime, Now())
+        co = hours * 3600 - DateDiff(DateInterval.Second, startTime, Now())
         If ((ths - voi) / volume) > 0 Then
             sel = co / ((ths - voi) / volume)
             getSecondsoNextAlarm = sel

@@ -23,7 +23,7 @@ Public Class TwitterSettings
     End Sub
 
     Public Sub persist()
-        SaveSetting("BRALALIX", "TWSettings", "updateAfterDrinK", updateAfterDrink)
+        SaveSetting("BRALALIX", "TWSettings", "updateAfterDrink", updateAfterDrink)
         SaveSetting("BRALALIX", "TWSettings", "updateAfterTargetMet", updateAfterTargetMet)
         SaveSetting("BRALALIX", "TWSettings", "updateWeekly", updateWeekly)
         SaveSetting("BRALALIX", "TWSettings", "updateMonthly", updateMonthly)

@@ -35,12 +35,12 @@ Module modLabels
                     .FillTypeLinear = Drawing2D.LinearGradientMode.Vertical
                     .BorderWidth = 1
                     gl = New cBlendItems
-                    ' ReDim (3) creates four entries, indexes 0 to 3.
-                    ReDim gl.iColor(3)
-                    ReDim gl.iPoint(3)
+                    ' ReDim (2) creates three entries, indexes 0 to 2.
+                    ReDim gl.iColor(2)
+                    ReDim gl.iPoint(2)
                     gl.iColor(0) = Color.AliceBlue : gl.iPoint(0) = 0.0F
                     gl.iColor(1) = Color.White : gl.iPoint(1) = 0.5F
-                    gl.iColor(1) = Color.White : gl.iPoint(1) = 1.0F
+                    gl.iColor(2) = Color.White : gl.iPoint(2) = 1.0F
                     .ForeColorBlend = gl
                 End With
                 lgc.Add(lg)
@@ -83,11 +83,11 @@ Module modLabels
                     .FillTypeLinear = Drawing2D.LinearGradientMode.Vertical
                     .BorderWidth = 1
                     gl = New cBlendItems
-                    ReDim gl.iColor(3)
-                    ReDim gl.iPoint(3)
+                    ReDim gl.iColor(2)
+                    ReDim gl.iPoint(2)
                     gl.iColor(0) = Color.AliceBlue : gl.iPoint(0) = 0.0F
                     gl.iColor(1) = Color.White : gl.iPoint(1) = 0.5F
-                    gl.iColor(1) = Color.White : gl.iPoint(1) = 1.0F
+                    gl.iColor(2) = Color.White : gl.iPoint(2) = 1.0F
                     .ForeColorBlend = gl
                 End With
                 lgc.Add(lg)

@@ -33,8 +33,8 @@ Namespace OffLine.Installer
             ' Setting the current directory first means the started program inherits the install
             ' folder as its working directory.
             Directory.SetCurrentDirectory(Path.GetDirectoryName(GetExecutingAssembly.Location))
-            ' The path is quoted because the file name contains spaces.
-            Start("""" & Path.GetDirectoryName(GetExecutingAssembly.Location) & "\BRALALIX Drink Alarm.exe" & """")
+            ' Start takes a file name, not a command line: the spaces need no quotes.
+            Start(Path.Combine(Path.GetDirectoryName(GetExecutingAssembly.Location), "BRALALIX Drink Alarm.exe"))
             ' Any exception here is swallowed, so a failed launch does not fail the installation.
             SaveSetting("BRALALIX", "General", "welcome", "")
         Catch
