@@ -47,6 +47,7 @@ Public Class FacebookSettingsDialog
   End Sub
 
   Private Sub pbFacebook_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbFacebook.Click
+    Form1.facebook.Authorise(True)
   End Sub
 
   ''' <summary>

@@ -32,7 +32,7 @@ Public Class TwitterSettingsDialog
     End Sub
 
     Private Sub pbTwitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbTwitter.Click
-        Dim tw As MyTwitter = New MyTwitter()
+        Dim tw As MyTwitter = Form1.twitter
         tw.Authorise(True)
     End Sub
 

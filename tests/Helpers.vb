@@ -59,13 +59,19 @@ Public Module UI
     Public Function Answering(ByVal answer As Action(Of Form), ByVal body As Action) As List(Of String)
         Dim seen As New List(Of Form)
         Dim titles As New List(Of String)
+        Dim failure As Exception = Nothing
         Dim watch As New Timer With {.Interval = 100}
         AddHandler watch.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                        If f.Modal AndAlso Not seen.Contains(f) Then
                                            seen.Add(f)
                                            titles.Add(f.Text)
-                                           answer(f)
+                                           Try
+                                               answer(f)
+                                           Catch ex As Exception
+                                               failure = If(failure, ex)
+                                               f.Close()
+                                           End Try
                                        End If
                                    Next
                                End Sub
@@ -76,6 +82,7 @@ Public Module UI
             watch.Stop()
             watch.Dispose()
         End Try
+        If failure IsNot Nothing Then Throw New Exception("answering " & titles.Last() & ": " & failure.Message, failure)
         Return titles
     End Function
 
@@ -89,6 +96,16 @@ Public Module UI
 
     Public Sub Click(ByVal button As Button)
         button.PerformClick()
+        Application.DoEvents()
+    End Sub
+End Module
+
+Public Module Clicks
+    ''' <summary>
+    ''' A click on a control that has no PerformClick, such as a PictureBox.
+    ''' </summary>
+    Public Sub ClickOn(ByVal target As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
         Application.DoEvents()
     End Sub
 End Module
