@@ -1,12 +1,15 @@
 Namespace ScreenShot
     ''' <summary>
-    ''' Saves a picture of a window of this program to a file.
+    ''' Saves a picture of a window of this program, as it stands on the screen, to a file.
     ''' </summary>
     Public Class ScreenCapture
         Public Sub CaptureWindowToFile(ByVal handle As IntPtr, ByVal filename As String, ByVal format As System.Drawing.Imaging.ImageFormat)
             Dim window As Control = Control.FromHandle(handle)
-            Using picture As New Bitmap(window.Width, window.Height)
-                window.DrawToBitmap(picture, New Rectangle(0, 0, window.Width, window.Height))
+            Dim area As Rectangle = window.RectangleToScreen(window.ClientRectangle)
+            Using picture As New Bitmap(area.Width, area.Height)
+                Using canvas As Graphics = Graphics.FromImage(picture)
+                    canvas.CopyFromScreen(area.Location, Point.Empty, area.Size)
+                End Using
                 ' A FileStream takes the path as the rest of the program writes it.
                 Using file As New IO.FileStream(filename, IO.FileMode.Create)
                     picture.Save(file, format)
