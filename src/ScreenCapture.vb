@@ -5,7 +5,8 @@ Namespace ScreenShot
     Public Class ScreenCapture
         Public Sub CaptureWindowToFile(ByVal handle As IntPtr, ByVal filename As String, ByVal format As System.Drawing.Imaging.ImageFormat)
             Dim window As Control = Control.FromHandle(handle)
-            Dim area As Rectangle = window.RectangleToScreen(window.ClientRectangle)
+            ' Only what is on the screen can be read from it.
+            Dim area As Rectangle = Rectangle.Intersect(window.RectangleToScreen(window.ClientRectangle), Screen.FromControl(window).Bounds)
             Using picture As New Bitmap(area.Width, area.Height)
                 Using canvas As Graphics = Graphics.FromImage(picture)
                     canvas.CopyFromScreen(area.Location, Point.Empty, area.Size)

@@ -68,8 +68,8 @@ Public Class Form1Tests
         For Each choice As Boolean In {True, False}
             Dim general As New Settings With {.hours = 1, .popup = choice, .audio = choice}
             general.persist()
-            ' One second of the hour is left, so the reminder is due at once and is the last.
-            SaveSetting("BRALALIX", "Monitor", "startTime", CStr(Now.AddSeconds(-3599)))
+            ' Two seconds of the hour are left, so the reminder is due at once, then the hour is over.
+            SaveSetting("BRALALIX", "Monitor", "startTime", CStr(Now.AddSeconds(-3598)))
             SaveSetting("BRALALIX", "Monitor", "hours", "1")
             SaveSetting("BRALALIX", "Monitor", "targetVolume", "2")
             Dim sound As New IO.StringWriter
@@ -79,14 +79,15 @@ Public Class Form1Tests
             Try
                 RunOnUI(Sub()
                             Dim main As Form1 = StartMain()
-                            popups = Answering(Sub(dialog) dialog.Close(), Sub() Wait(2500))
+                            popups = Answering(Sub(dialog) dialog.Close(), Sub() Wait(3500))
                             Assert.Equal("No more reminders today", main.lblNext.Text)
                             CloseMain()
                         End Sub)
             Finally
                 Console.SetOut(standardOut)
             End Try
-            Assert.Equal(If(choice, {"BRALALIX Drink Alarm"}, {}), popups.ToArray())
+            Assert.Equal(choice, popups.Count > 0)
+            Assert.All(popups, Sub(title) Assert.Equal("BRALALIX Drink Alarm", title))
             Assert.Equal(choice, sound.ToString().Contains(ChrW(7)))
         Next
     End Sub

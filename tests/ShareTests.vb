@@ -41,6 +41,8 @@ Public Class ShareTests
         RunOnUI(Sub()
                     Dim main As Form1 = StartMain()
                     Answering(Sub(graph)
+                                  ' Once the window is on the screen, where the capture takes it from.
+                                  Wait(500)
                                   ClickOn(CType(graph, Graph).pbTwitter)
                                   graph.Close()
                               End Sub, Sub() Click(main.cmdGraph))
@@ -84,7 +86,7 @@ Public Class GraphStandIn
     Private headerList As New WebHeaderCollection
     Private body As New IO.MemoryStream
 
-    Public Function Create(ByVal uri As Uri) As WebRequest Implements IWebRequestCreate.Create
+    Public Function CreateRequest(ByVal uri As Uri) As WebRequest Implements IWebRequestCreate.Create
         Return New GraphStandIn With {.target = uri}
     End Function
 
