@@ -79,6 +79,7 @@ Public Class Form1
     End Sub
 
     Private Sub schedule()
+        ' Asked first: it also fills in Monitor.hours from the settings when none is stored.
         Dim seconds As Integer = myMonitor.getSecondsoNextAlarm(mySettings.vesselCapacity)
         If DateDiff(DateInterval.Second, myMonitor.startTime, Now) >= myMonitor.hours * 3600 Then
             Timer1.Enabled = False
