@@ -38,12 +38,16 @@ Public Module UI
     End Function
 
     ''' <summary>
-    ''' The main window as the program starts it: My.Forms' Form1, shown.
+    ''' The main window as the program starts it: My.Forms' Form1, shown and active.
     ''' </summary>
     Public Function StartMain() As Form1
         Dim main As Form1 = Global.RalviNor.My.MyProject.Forms.Form1
         main.Show()
-        Application.DoEvents()
+        Dim until As Date = Now.AddSeconds(Patience)
+        While Form.ActiveForm IsNot main
+            If Now > until Then Throw New TimeoutException("the main window was never activated")
+            Wait(20)
+        End While
         Return main
     End Function
 
@@ -53,25 +57,41 @@ Public Module UI
     End Sub
 
     ''' <summary>
+    ''' How long, in seconds, a window may take to become active, or to be answered and closed.
+    ''' </summary>
+    Public Const Patience As Integer = 20
+
+    ''' <summary>
     ''' Runs body; each modal window that opens meanwhile is handed to answer, which must close
-    ''' it. Returns the titles of those windows in order.
+    ''' it, as a user would: only once the window is active, so that its Load and Activated
+    ''' handlers have run. A window still open after Patience seconds is closed and fails the
+    ''' test. Returns the titles of the answered windows in order.
     ''' </summary>
     Public Function Answering(ByVal answer As Action(Of Form), ByVal body As Action) As List(Of String)
         Dim seen As New List(Of Form)
         Dim titles As New List(Of String)
         Dim failure As Exception = Nothing
+        Dim until As Date = Now.AddSeconds(Patience)
         Dim watch As New Timer With {.Interval = 100}
         AddHandler watch.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       If f.Modal AndAlso Not seen.Contains(f) Then
+                                       If Not f.Modal Then Continue For
+                                       If Now > until Then
+                                           failure = If(failure, New TimeoutException(f.Text & " was still open after " & Patience & " seconds"))
+                                           f.Close()
+                                       ElseIf Form.ActiveForm Is f AndAlso Not seen.Contains(f) Then
                                            seen.Add(f)
                                            titles.Add(f.Text)
-                                           Try
-                                               answer(f)
-                                           Catch ex As Exception
-                                               failure = If(failure, ex)
-                                               f.Close()
-                                           End Try
+                                           ' Posted, so that this timer goes on watching while the answer runs: a
+                                           ' window that the answer opens is met and fails the test, not hangs it.
+                                           f.BeginInvoke(Sub()
+                                                             Try
+                                                                 answer(f)
+                                                             Catch ex As Exception
+                                                                 failure = If(failure, New Exception("answering " & f.Text & ": " & ex.Message, ex))
+                                                                 f.Close()
+                                                             End Try
+                                                         End Sub)
                                        End If
                                    Next
                                End Sub
@@ -82,7 +102,7 @@ Public Module UI
             watch.Stop()
             watch.Dispose()
         End Try
-        If failure IsNot Nothing Then Throw New Exception("answering " & titles.Last() & ": " & failure.Message, failure)
+        If failure IsNot Nothing Then Throw failure
         Return titles
     End Function
 
