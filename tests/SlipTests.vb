@@ -74,7 +74,6 @@ Public Class SlipTests
         Dim started As String = IO.Path.Combine(programHome, ".mono/registry/CurrentUser/software/vb and vba program settings/bralalix/monitor/values.xml")
         Environment.SetEnvironmentVariable("HOME", programHome)
         Try
-            Dim installer As New OffLine.Installer.InstallerClass
             ' Mono's Installer.Commit raises no events: this raises Committed as the installer does.
             GetType(Configuration.Install.Installer).GetMethod("OnCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(New OffLine.Installer.InstallerClass, {New Hashtable})
             Dim until As Date = Now.AddSeconds(30)
@@ -85,7 +84,9 @@ Public Class SlipTests
             Assert.Equal("", GetSetting("BRALALIX", "General", "welcome", "unset"))
         Finally
             Environment.SetEnvironmentVariable("HOME", home)
-            Diagnostics.Process.Start("pkill", "-f ""BRALALIX Drink Alarm.exe""").WaitForExit()
+            ' Ends only the copy that the installer started, from beside the program's assembly here.
+            Dim program As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Form1).Assembly.Location), "BRALALIX Drink Alarm.exe")
+            Diagnostics.Process.Start("pkill", "-f """ & program & """").WaitForExit()
         End Try
     End Sub
 
