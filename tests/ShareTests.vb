@@ -1,5 +1,3 @@
-Imports System.Net
-
 ''' <summary>
 ''' Sharing the graph: the upload, the Twitter share from the graph, and what Facebook is sent.
 ''' </summary>
