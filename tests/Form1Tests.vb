@@ -31,6 +31,8 @@ Public Class Form1Tests
                     Click(main.cmdDrink)
                     Answering(Sub(dialog)
                                   Dim wiz As EstimatorWiz = dialog
+                                  ' Its Activated handler loads est: a user types only after that.
+                                  WaitFor(Function() wiz.est IsNot Nothing, "the Estimator's activation")
                                   wiz.txtWeightKg.Text = "70"
                                   wiz.Panel4.Controls.OfType(Of ComboIcon)().Single().SelectedIndex = 7
                                   wiz.cmdSave.PerformClick()

@@ -43,11 +43,7 @@ Public Module UI
     Public Function StartMain() As Form1
         Dim main As Form1 = Global.RalviNor.My.MyProject.Forms.Form1
         main.Show()
-        Dim until As Date = Now.AddSeconds(Patience)
-        While Form.ActiveForm IsNot main
-            If Now > until Then Throw New TimeoutException("the main window was never activated")
-            Wait(20)
-        End While
+        WaitFor(Function() Form.ActiveForm Is main, "the main window's activation")
         Return main
     End Function
 
@@ -63,9 +59,10 @@ Public Module UI
 
     ''' <summary>
     ''' Runs body; each modal window that opens meanwhile is handed to answer, which must close
-    ''' it, as a user would: only once the window is active, so that its Load and Activated
-    ''' handlers have run. A window still open after Patience seconds is closed and fails the
-    ''' test. Returns the titles of the answered windows in order.
+    ''' it, as a user would: only once the window is active (a window whose Activated handler
+    ''' loads it waits for that too: Mono posts the activation after it makes the window active).
+    ''' A window still open after Patience seconds is closed and fails the test. Returns the
+    ''' titles of the answered windows in order.
     ''' </summary>
     Public Function Answering(ByVal answer As Action(Of Form), ByVal body As Action) As List(Of String)
         Dim seen As New List(Of Form)
@@ -105,6 +102,18 @@ Public Module UI
         If failure IsNot Nothing Then Throw failure
         Return titles
     End Function
+
+    ''' <summary>
+    ''' Waits, handling the window messages meanwhile, until condition holds; fails after
+    ''' Patience seconds.
+    ''' </summary>
+    Public Sub WaitFor(ByVal condition As Func(Of Boolean), ByVal what As String)
+        Dim until As Date = Now.AddSeconds(Patience)
+        While Not condition()
+            If Now > until Then Throw New TimeoutException(what & " did not come within " & Patience & " seconds")
+            Wait(20)
+        End While
+    End Sub
 
     Public Sub Wait(ByVal milliseconds As Integer)
         Dim until As Date = Now.AddMilliseconds(milliseconds)
