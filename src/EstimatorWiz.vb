@@ -227,8 +227,8 @@ Public Class EstimatorWiz
             Me.cboExercise.SelectedIndex = 0
         End If
         Dim vi As Integer = est.vesselIndex
-        ' The cboVessels index is taken as the stored vesselIndex minus one.
-        cboVessels.SelectedIndex = vi - 1
+        ' The stored vesselIndex is MyCombo's own zero-based index.
+        MyCombo.SelectedIndex = vi
         ' All radios are cleared first. Only numExercisePeriods values 0 to 4 (0 to 120 minutes in
         ' 30-minute steps) check one.
         radExerciseMins0.Checked = False
@@ -258,6 +258,7 @@ Public Class EstimatorWiz
             est.hours = 8
         End If
         Me.txtHours1.Text = est.hours
+        Me.txtHours.Value = est.hours
         est.persist()
     End Sub
 

@@ -9,16 +9,21 @@ Public Class GeneralSettings
     ' The "OK" button was clicked. Save the user's configuration.
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
         ' Save the settings.
-        Me.Settings.dailyEstimate = CDbl(txtDailyEstimate.Text)
-        ' CInt rounds halves to the nearest even number, so "2.5" is saved as 2 and "3.7" as 4.
-        ' Empty or non-numeric text throws here, before persist runs, so nothing is saved.
-        Me.Settings.vesselCapacity = CInt(txtVesselCapacity.Text)
-        Me.Settings.hours = CInt(txtHours.Text)
-        Me.Settings.popup = chkPopup.Checked
-        Me.Settings.audio = chkAudio.Checked()
-        Me.Settings.exercisePeriods = chkExercisePeriods.Checked
-        Me.Settings.numExercisePeriods = CInt(txtNumExercisePeriods.Text)
-        Me.Settings.weight = CInt(txtWeightKg.Text)
+        Try
+            Me.Settings.dailyEstimate = CDbl(txtDailyEstimate.Text)
+            ' CInt rounds halves to the nearest even number, so "2.5" is saved as 2 and "3.7" as 4.
+            Me.Settings.vesselCapacity = CInt(txtVesselCapacity.Text)
+            Me.Settings.hours = CInt(txtHours.Text)
+            Me.Settings.popup = chkPopup.Checked
+            Me.Settings.audio = chkAudio.Checked()
+            Me.Settings.exercisePeriods = chkExercisePeriods.Checked
+            Me.Settings.numExercisePeriods = CInt(txtNumExercisePeriods.Text)
+            Me.Settings.weight = CInt(txtWeightKg.Text)
+        Catch ex As InvalidCastException
+            ' Empty or non-numeric text: nothing is saved and the dialog stays open.
+            MsgBox("Please enter a number in each box.", MsgBoxStyle.Exclamation, "BRALALIX Drink Alarm")
+            Exit Sub
+        End Try
 
         ' Persist them.
         Me.Settings.persist()

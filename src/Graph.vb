@@ -261,9 +261,8 @@ Public Class Graph
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim ss As New ScreenShot.ScreenCapture
-            ' Overwrites graph.jpg in the program folder on every share. Any failure in capture,
-            ' upload or post is swallowed without a message, and the cursor is still restored
-            ' below.
+            ' Overwrites graph.jpg in the program folder on every share. A failure in capture or
+            ' upload is told in a message, and the cursor is still restored below.
             ss.CaptureWindowToFile(Me.Handle, My.Application.Info.DirectoryPath & "\graph.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
             Dim iu As New ImageUpload
             Dim imageurl As String = iu.UploadImage(My.Application.Info.DirectoryPath & "\graph.jpg")
@@ -271,6 +270,7 @@ Public Class Graph
             mf.Post("My Graph", imageurl)
 
         Catch ex As Exception
+            MsgBox("The graph could not be shared: " & ex.Message)
         End Try
         Me.Cursor = Cursors.Arrow
     End Sub
@@ -286,6 +286,7 @@ Public Class Graph
             mf.Post("My Graph", imageurl)
 
         Catch ex As Exception
+            MsgBox("The graph could not be shared: " & ex.Message)
         End Try
         Me.Cursor = Cursors.Arrow
     End Sub

@@ -26,17 +26,19 @@ Public Class MyFacebook
 
             Dim uploadDataUrl As String = "https://graph.facebook.com/ME/feed"
 
-            Dim webClient As New System.Net.WebClient()
-            webClient.Headers.Add("Content-Type", "application/x-www-form-urlencoded")
-            Dim strdata As String = "access_token=" & access_token & "&message=" & msg & "&name=Brightspring Supplies Drink Alarm&link=http://www.brightspring.example/drink-alarm/"
-            If fname <> "" Then
-                strdata &= "&picture=http://www.brightspring.example/drinkalarm/uploads/" & fname
-            End If
+            Using webClient As New System.Net.WebClient()
+                webClient.Headers.Add("Content-Type", "application/x-www-form-urlencoded")
+                ' Each value is form-encoded, so an "&" or "+" in the message stays part of it.
+                Dim strdata As String = "access_token=" & System.Uri.EscapeDataString(access_token) & "&message=" & System.Uri.EscapeDataString(msg) & "&name=Brightspring%20Supplies%20Drink%20Alarm&link=http://www.brightspring.example/drink-alarm/"
+                If fname <> "" Then
+                    strdata &= "&picture=http://www.brightspring.example/drinkalarm/uploads/" & System.Uri.EscapeDataString(fname)
+                End If
 
-            Dim bytes = System.Text.Encoding.ASCII.GetBytes(System.Uri.EscapeUriString(strdata))
+                Dim bytes = System.Text.Encoding.ASCII.GetBytes(strdata)
 
-            Dim reply As Byte() = webClient.UploadData(uploadDataUrl, "POST", bytes)
-            Debug.Write(System.Text.Encoding.ASCII.GetString(reply))
+                Dim reply As Byte() = webClient.UploadData(uploadDataUrl, "POST", bytes)
+                Debug.Write(System.Text.Encoding.ASCII.GetString(reply))
+            End Using
 
         Catch ex As Exception
 
@@ -87,7 +89,7 @@ Public Class MyFacebook
             End If
 
         Catch ex As Exception
-
+            MsgBox("There was a problem activating your Facebook account. Please try again or contact Brightspring.example for support")
         End Try
     End Sub
 End Class

@@ -66,13 +66,14 @@ Public Class MyTwitter
             End If
 
         Catch ex As Exception
-
+            MsgBox("There was a problem activating your Twitter account. Please try again or contact Brightspring.example for support")
         End Try
 
     End Sub
 
     Public Function ApplyPIN(ByVal pin As String) As Boolean
         ApplyPIN = tvb.ValidatePIN(pin)
+        If Not ApplyPIN Then Exit Function
         access_token = tvb.Token
         access_secret = tvb.TokenSecret
         SaveSetting("BRALALIX", "TW", "access_token", access_token)

@@ -39,6 +39,17 @@ Public Class Form1Tests
                               End Sub, Sub() Click(main.cmdEstimator))
                     Assert.Equal("Today's target: 1.4 litres", main.lblTarget.Text)
                     Assert.Equal("Drunk so far: 0.00 litres (0 drinks)", main.lblDrunk.Text)
+                    ' Reopened, it shows the saved vessel and hours: one hour up from 8 is 9.
+                    Answering(Sub(dialog)
+                                  Dim wiz As EstimatorWiz = dialog
+                                  WaitFor(Function() wiz.est IsNot Nothing, "the Estimator's activation")
+                                  Assert.Equal(7, wiz.Panel4.Controls.OfType(Of ComboIcon)().Single().SelectedIndex)
+                                  wiz.cmdNext.PerformClick()
+                                  wiz.cmdNext.PerformClick()
+                                  wiz.Button2.PerformClick()
+                                  wiz.cmdSave.PerformClick()
+                              End Sub, Sub() Click(main.cmdEstimator))
+                    Assert.Equal("Today's target: 1.6 litres", main.lblTarget.Text)
                     CloseMain()
                 End Sub)
         Assert.Equal("1000", GetSetting("BRALALIX", "Monitor", "lastVesselCap", ""))
@@ -49,11 +60,21 @@ Public Class Form1Tests
     Public Sub GeneralSettingsOkAppliesTheNewTarget()
         RunOnUI(Sub()
                     Dim main As Form1 = StartMain()
-                    Answering(Sub(dialog)
-                                  Dim general As GeneralSettings = dialog
-                                  general.txtDailyEstimate.Text = "2.5"
-                                  general.cmdOK.PerformClick()
-                              End Sub, Sub() Click(main.cmdSettings))
+                    Dim general As GeneralSettings = Nothing
+                    Dim opened As List(Of String) = Answering(Sub(dialog)
+                                                                  ' The message that letters are not a number is closed.
+                                                                  If general IsNot Nothing Then dialog.Close() : Exit Sub
+                                                                  general = dialog
+                                                                  general.txtHours.Text = "eight"
+                                                                  general.cmdOK.PerformClick()
+                                                                  general.txtHours.Text = "8"
+                                                                  general.txtDailyEstimate.Text = "2.5"
+                                                                  general.cmdOK.PerformClick()
+                                                              End Sub, Sub() Click(main.cmdSettings))
+                    Assert.Equal({general.Text, "BRALALIX Drink Alarm"}, opened.ToArray())
+                    ' Disposed with the message that it owns: Mono's finalizer of an owned window lays out
+                    ' its owner, and at the runner's shutdown that owner's fonts are gone, which hangs it.
+                    general.Dispose()
                     Assert.Equal("Today's target: 2.5 litres", main.lblTarget.Text)
                     CloseMain()
                 End Sub)
@@ -143,13 +164,17 @@ Public Class Form1Tests
                     Dim main As Form1 = StartMain()
                     Dim dialog As New TwitterSettingsDialog
                     dialog.Show()
-                    ClickOn(dialog.pbTwitter)
+                    Assert.Empty(Answering(Sub(box) box.Close(), Sub() ClickOn(dialog.pbTwitter)))
                     Assert.True(main.GroupBox1.Visible)
                     Assert.Equal(640, main.Width)
                     Assert.Equal("twitter.com", main.wb.Url.Host)
+                    ' An earlier connection's tokens outlive a refused PIN.
+                    SaveSetting("BRALALIX", "TW", "access_token", "earlier")
                     Dim refused As List(Of String) = Answering(Sub(box) box.Close(), Sub() Click(main.cmdPIN))
                     Assert.Equal({"BRALALIX Drink Alarm"}, refused.ToArray())
                     Assert.True(main.GroupBox1.Visible)
+                    Assert.Equal("earlier", GetSetting("BRALALIX", "TW", "access_token", ""))
+                    Assert.False(main.Timer2.Enabled)
                     main.txtPIN.Text = "1234567"
                     Click(main.cmdPIN)
                     Assert.False(main.GroupBox1.Visible)
@@ -168,7 +193,7 @@ Public Class Form1Tests
                     Dim main As Form1 = StartMain()
                     Dim dialog As New FacebookSettingsDialog
                     dialog.Show()
-                    ClickOn(dialog.pbFacebook)
+                    Assert.Empty(Answering(Sub(box) box.Close(), Sub() ClickOn(dialog.pbFacebook)))
                     Assert.Equal("www.brightspring.example", main.wb.Url.Host)
                     Assert.True(main.Timer2.Enabled)
                     dialog.Close()

@@ -67,6 +67,8 @@ Public Class ShareTests
                      "&name=Brightspring%20Supplies%20Drink%20Alarm&link=http://www.brightspring.example/drink-alarm/" &
                      "&picture=http://www.brightspring.example/drinkalarm/uploads/pic.jpg", GraphStandIn.Sent)
         Assert.Equal("POST https://graph.facebook.com/ME/feed", GraphStandIn.Request)
+        facebook.Post("Salt & ice + water")
+        Assert.StartsWith("access_token=abc&message=Salt%20%26%20ice%20%2B%20water%20Powered", GraphStandIn.Sent)
     End Sub
 End Class
 
