@@ -80,7 +80,7 @@ Public Class Form1
 
     Private Sub schedule()
         ' Asked first: it also fills in Monitor.hours from the settings when none is stored.
-        Dim seconds As Integer = myMonitor.getSecondsoNextAlarm(mySettings.vesselCapacity)
+        Dim seconds As Integer = myMonitor.getSecondsToNextAlarm(mySettings.vesselCapacity)
         If DateDiff(DateInterval.Second, myMonitor.startTime, Now) >= myMonitor.hours * 3600 Then
             Timer1.Enabled = False
             lblNext.Text = "No more reminders today"

@@ -156,7 +156,7 @@ Public Class Monitor
     ''' 500 taken, volume 250, so 6 drinks are left. With hours 8 and startTime equal to now, 28800
     ''' / 6 = 4800 seconds. Once the target is met, the whole period co is returned.
     ''' </summary>
-    Function getSecondsoNextAlarm(ByVal volume As Integer)
+    Function getSecondsToNextAlarm(ByVal volume As Integer)
         Dim ths As Integer
         Dim voi As Integer
         Dim co As Integer
@@ -169,9 +169,9 @@ Public Class Monitor
         co = hours * 3600 - DateDiff(DateInterval.Second, startTime, Now())
         If ((ths - voi) / volume) > 0 Then
             sel = co / ((ths - voi) / volume)
-            getSecondsoNextAlarm = sel
+            getSecondsToNextAlarm = sel
         Else
-            getSecondsoNextAlarm = co
+            getSecondsToNextAlarm = co
         End If
     End Function
 End Class

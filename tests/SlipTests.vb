@@ -47,7 +47,7 @@ Public Class SlipTests
         Dim m As New Monitor With {.mySettings = New Settings, .hours = 8, .targetVolume = 2, .startTime = Now.AddHours(-1)}
         m.takeDrink(0, 500)
         ' 7 hours left for (2000 - 500) / 250 = 6 drinks.
-        Assert.InRange(CInt(m.getSecondsoNextAlarm(250)), 4199, 4200)
+        Assert.InRange(CInt(m.getSecondsToNextAlarm(250)), 4199, 4200)
     End Sub
 
     <Fact>
