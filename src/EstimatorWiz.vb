@@ -16,7 +16,7 @@ Public Class EstimatorWiz
     Private WithEvents MyCombo As New ComboIcon
 
 
-    Private Sub Estimator1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub EstimatorWiz_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         curpan = 1
         ' 325 pixels is enough to show one 321-wide panel at a time.
         Me.Width = 325
@@ -68,7 +68,7 @@ Public Class EstimatorWiz
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNext.Click
+    Private Sub cmdNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNext.Click
 
 
         Dim ctrlname As String = "Panel" & curpan
@@ -108,7 +108,7 @@ Public Class EstimatorWiz
 
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrevious.Click
+    Private Sub cmdPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrevious.Click
 
         Dim ctrlname As String = "Panel" & curpan
         Dim ctrl As Control = Me.Controls.Find(ctrlname, True)(0)
@@ -353,7 +353,7 @@ Public Class EstimatorWiz
     ''' <summary>
     ''' loadEst writes this hidden box, which fires this handler and sets est.hours again.
     ''' </summary>
-    Private Sub txtHours_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtHours1.TextChanged
+    Private Sub txtHours1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtHours1.TextChanged
         est.hours = MyCInt(txtHours1.Text)
         est.persist()
     End Sub
@@ -404,13 +404,13 @@ Public Class EstimatorWiz
     ''' <summary>
     ''' DownButton and UpButton keep the value between the control's 0 and 24 limits.
     ''' </summary>
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         txtHours.DownButton()
         est.hours = MyCInt(txtHours.Text)
         est.persist()
     End Sub
 
-    Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         txtHours.UpButton()
         est.hours = MyCInt(txtHours.Text)
         est.persist()
