@@ -226,9 +226,8 @@ Public Class EstimatorWiz
         Else
             Me.cboExercise.SelectedIndex = 0
         End If
-        Dim vi As Integer = est.vesselIndex
         ' The stored vesselIndex is MyCombo's own zero-based index.
-        MyCombo.SelectedIndex = vi
+        MyCombo.SelectedIndex = est.vesselIndex
         ' All radios are cleared first. Only numExercisePeriods values 0 to 4 (0 to 120 minutes in
         ' 30-minute steps) check one.
         radExerciseMins0.Checked = False

@@ -32,8 +32,7 @@ Public Class TwitterSettingsDialog
     End Sub
 
     Private Sub pbTwitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbTwitter.Click
-        Dim tw As MyTwitter = Form1.twitter
-        tw.Authorise(True)
+        Form1.twitter.Authorise(True)
     End Sub
 
     Private Sub chkUseTW_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkUseTW.CheckedChanged
