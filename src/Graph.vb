@@ -136,17 +136,17 @@ Public Class Graph
                 Dim tstamp As Date = CDate(cols(0) & " " & cols(1))
                 If curval = 0 Then
                     ' Drunk volume in whole vessels, rounded by CInt: 500 / 227 = 2.2 becomes 2.
-                    list.Add(tstamp.ToOADate, CDbl(CInt(cols(2) / vesselcap)))
+                    list.Add(tstamp.ToOADate, CInt(cols(2) / vesselcap))
                 End If
                 If curval = 1 Then
                     ' The target field is scaled by 1000 before dividing: 2 * 1000 / 227 = 8.8
                     ' becomes 9.
-                    list.Add(tstamp.ToOADate, CDbl(CInt(cols(3) * 1000 / vesselcap)))
+                    list.Add(tstamp.ToOADate, CInt(cols(3) * 1000 / vesselcap))
                 End If
                 If curval = 2 Then
                     'we get both
-                    list.Add(tstamp.ToOADate, CDbl(CInt(cols(2) / vesselcap)))
-                    list2.Add(tstamp.ToOADate, CDbl(CInt(cols(3) * 1000 / vesselcap)))
+                    list.Add(tstamp.ToOADate, CInt(cols(2) / vesselcap))
+                    list2.Add(tstamp.ToOADate, CInt(cols(3) * 1000 / vesselcap))
                 End If
 
             End If
