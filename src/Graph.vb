@@ -282,8 +282,8 @@ Public Class Graph
             ss.CaptureWindowToFile(Me.Handle, My.Application.Info.DirectoryPath & "\graph.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
             Dim iu As New ImageUpload
             Dim imageurl As String = iu.UploadImage(My.Application.Info.DirectoryPath & "\graph.jpg")
-            Dim mf As New MyTwitter
-            mf.Post("My Graph", imageurl)
+            Dim mt As New MyTwitter
+            mt.Post("My Graph", imageurl)
 
         Catch ex As Exception
             MsgBox("The graph could not be shared: " & ex.Message)
