@@ -114,7 +114,7 @@ Public Class Monitor
         For Each drink In drinksTaken
             ' One drink per CRLF-terminated line as vesselIndex|volume|date. load reads the same
             ' layout.
-            line = drink("vesselIndex") & "|" & drink("volume") & "|" & drink("date") & Chr(13) & Chr(10)
+            line = drink("vesselIndex") & "|" & drink("volume") & "|" & drink("date") & vbCrLf
             st = st & line
         Next
         SaveSetting("BRALALIX", "Monitor", "drinksTaken", st)
@@ -132,7 +132,7 @@ Public Class Monitor
         Dim drink As Collection
         ' With nothing stored, the drinks already in memory are kept.
         If Not st = "" Then
-            lines = Split(st, Chr(13) & Chr(10))
+            lines = Split(st, vbCrLf)
             drinksTaken = New Collection
             For Each line In lines
                 If Not line = "" Then
