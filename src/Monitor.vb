@@ -146,10 +146,10 @@ Public Class Monitor
             Next
         End If
         startTime = CDate(GetSetting("BRALALIX", "Monitor", "startTime", "1970-01-01"))
-        targetVolume = CDbl(GetSetting("BRALALIX", "Monitor", "targetVolume", CStr(0)))
-        status = CBool(GetSetting("BRALALIX", "Monitor", "status", CStr(False)))
-        vi = CInt(GetSetting("BRALALIX", "Monitor", "vi", CStr(0)))
-        hours = CInt(GetSetting("BRALALIX", "Monitor", "hours", CStr(8)))
+        targetVolume = CDbl(GetSetting("BRALALIX", "Monitor", "targetVolume", "0"))
+        status = CBool(GetSetting("BRALALIX", "Monitor", "status", "False"))
+        vi = CInt(GetSetting("BRALALIX", "Monitor", "vi", "0"))
+        hours = CInt(GetSetting("BRALALIX", "Monitor", "hours", "8"))
     End Sub
     ''' <summary>
     ''' Spreads the remaining time over the drinks still needed. Example: target 2.0 scaled to 2000,
