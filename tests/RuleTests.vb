@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The rules the jobs rest on, each once seen to give a wrong result.
 ''' </summary>
-Public Class SlipTests
+Public Class RuleTests
     Public Sub New()
         FreshStart()
     End Sub
