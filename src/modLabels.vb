@@ -55,13 +55,13 @@ Module modLabels
     ''' <summary>
     ''' This is the same conversion for the labels inside a Panel.
     ''' </summary>
-    Public Sub ConvertToGLabel(ByVal f As Panel)
+    Public Sub ConvertToGLabel(ByVal pan As Panel)
         Dim ctl As Control
         Dim lg As gLabel.gLabel
         Dim lgc As New Collection
         Dim gl As gLabel.cBlendItems
         Dim lbl As Label
-        For Each ctl In f.Controls
+        For Each ctl In pan.Controls
             ' Unlike the Form overload, this one does not copy controls that are already gLabels.
             If TypeOf ctl Is Label And Not TypeOf ctl Is gLabel.gLabel Then
                 lbl = ctl
@@ -94,7 +94,7 @@ Module modLabels
             End If
         Next
         For Each lg In lgc
-            f.Controls.Add(lg)
+            pan.Controls.Add(lg)
             lg.BringToFront()
         Next
     End Sub
